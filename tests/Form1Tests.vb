@@ -17,7 +17,7 @@ Public Class Form1Tests
     End Sub
 
     ' Under a running clock: closes each open message box into boxes, or when none is open, the
-    ' Form1 that is open, into main.
+    ' forms that are open, into main.
     Private Shared Function Closer(boxes As List(Of Form), Optional main As List(Of Form) = Nothing) As Timer
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick,
@@ -27,7 +27,7 @@ Public Class Form1Tests
                 If found.Count > 0 Then
                     boxes.AddRange(found)
                 ElseIf main IsNot Nothing Then
-                    found = open.OfType(Of Form1).Cast(Of Form).ToList()
+                    found = open
                     main.AddRange(found)
                 End If
                 found.ForEach(Sub(o) o.Close())
